@@ -69,7 +69,7 @@ Public Class frmOptions
 
         'Load available network devices
         networks = network.getAllNetworkNames()
-        For i As Integer = 0 To UBound(networks) - 1
+        For i As Integer = 0 To UBound(networks)
             Me.cmbNetworkList.Items.Add(networks(i))
 
             ' Matched by exact display text, the same text stored on Ok.

@@ -64,11 +64,11 @@ Public Class frmMain
         Static i As Integer = 0
 
         ' Ticks come once a second (Interval 1000), so i returns to 0 on every tenth tick; that is
-        ' when the count is stored and the link state is re-read.
+        ' when the count is stored.
         i = (i + 1) Mod 10
 
-        ' isConnected is only refreshed on every tenth tick, so a link that goes up or down can be
-        ' counted wrongly for up to ten seconds.
+        ' The link state is re-read on every tick, so each second counts on the state it was in.
+        showNetworkState()
         If isConnected Then
             secondsCounter += 1
         End If
@@ -78,7 +78,6 @@ Public Class frmMain
 
         If i = 0 Then 'save  every 10 seconds
             My.Settings.usedSeconds = secondsCounter
-            showNetworkState()
         End If
 
     End Sub

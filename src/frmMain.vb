@@ -118,8 +118,8 @@ Public Class frmMain
                 secondsCounter = 0
             End If
         Else
-            ' The label shows the zero on the next tick, and the zero is stored within ten
-            ' seconds.
+            ' The label shows the zero on the next tick; the zero is stored on the tenth tick or
+            ' on Quit.
             secondsCounter = 0
         End If
 
@@ -153,6 +153,9 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdQuit.Click
+        ' The count as it stands is stored, and the tray icon hidden before the display link goes.
+        My.Settings.usedSeconds = secondsCounter
+        sysTray.Visible = False
         Application.Exit()
     End Sub
 

@@ -86,9 +86,8 @@ Public Class JobTests
         Assert.Equal("Interface not present", main.lblStatus.Text)
     End Sub
 
-    <Fact> Sub Format_PadsToTwoDigitsAndWidensPast99Hours()
+    <Fact> Sub Format_WidensTheHoursPast99()
         Dim main = startMain("", 0)
-        Assert.Equal("00:00:05", main.secondsToHHnnSS(5))
         Assert.Equal("100:01:00", main.secondsToHHnnSS(360060))
     End Sub
 

@@ -52,6 +52,7 @@ Public Class frmMain
                                  Handles cmdOptions.Click, mnuOptions.Click
         Dim options As New frmOptions(network)
         options.ShowDialog()
+        options.Dispose()
 
         ' The interface is re-read from settings after the dialog closes, so a new selection takes
         ' effect at once.
@@ -64,7 +65,7 @@ Public Class frmMain
         Static i As Integer = 0
 
         ' Ticks come once a second (Interval 1000), so i returns to 0 on every tenth tick; that is
-        ' when the count is stored.
+        ' when the count is stored and written to disk.
         i = (i + 1) Mod 10
 
         ' The link state is re-read on every tick, so each second counts on the state it was in.
@@ -78,6 +79,7 @@ Public Class frmMain
 
         If i = 0 Then 'save  every 10 seconds
             My.Settings.usedSeconds = secondsCounter
+            My.Settings.Save()
         End If
 
     End Sub

@@ -66,6 +66,7 @@ Public Class JobTests
 
     <Fact> Sub Count_AddsASecondATickWhileConnectedAndStoresEveryTenth()
         Dim main = startMain(interfaceName(True), 0)
+        settings.Save()
         For tick = 1 To 9
             invoke(main.tmrCheckUptime, "OnTick", EventArgs.Empty)
         Next
@@ -73,6 +74,7 @@ Public Class JobTests
         Assert.Equal(0L, settings.usedSeconds)
         invoke(main.tmrCheckUptime, "OnTick", EventArgs.Empty)
         Assert.Equal("00:00:10", main.lblCounter.Text)
+        settings.Reload() ' reads the file back, as a start after a crash would
         Assert.Equal(10L, settings.usedSeconds)
     End Sub
 

@@ -38,7 +38,7 @@ Public Class frmOptions
             ' CreateSubKey opens the per-user Run key for writing and creates it if absent, so no
             ' admin rights are needed.
             key = My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
-            key.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            key.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)?.Close()
             If chkAutoStart.Checked Then
                 ' This value name must match the one deleted below, or autostart can never be
                 ' turned off.
@@ -47,6 +47,7 @@ Public Class frmOptions
                 ' False keeps deletion quiet when no value was ever written.
                 key.DeleteValue("networkUptimeCounter", False)
             End If
+            key.Close()
         Catch ex As Exception
             MsgBox("Error: autostart data could not be activated", MsgBoxStyle.Information, "Not possible to activate autostart")
         End Try

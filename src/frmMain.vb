@@ -114,9 +114,9 @@ Public Class frmMain
 
     Private Sub lblReset_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblReset.LinkClicked
         If My.Settings.WarnBeforeReset Then
-            Dim result As Integer = MsgBox("Do you want to reset the counter? ", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton3, "Reset Counter?")
-            ' 6 is the Yes result; No and Cancel leave the counter unchanged.
-            If result = 6 Then 'user confirmed 
+            Dim result As MsgBoxResult = MsgBox("Do you want to reset the counter? ", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton3, "Reset Counter?")
+            ' No and Cancel leave the counter unchanged.
+            If result = MsgBoxResult.Yes Then 'user confirmed 
                 secondsCounter = 0
             End If
         Else

@@ -58,27 +58,20 @@ Public Class networkLayer
     
     'It returns the interface object given the interface name as string
     Private Function getNetworkByName(ByVal name As String) As NetworkInterface
-        Dim nwSelectedInterface As NetworkInterface
-        Dim networkList As Collection = New Collection
-        Dim NetworkCard As NetworkInterface() = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
+        Dim NetworkList As NetworkInterface() = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
         
         Try
-            For Each interf As NetworkInterface In NetworkCard
+            For Each interf As NetworkInterface In NetworkList
                 ' The first interface with a matching name wins; an empty or unknown name yields
                 ' Nothing.
                 If interf.Name = name Then
-                    nwSelectedInterface = interf
-                    ' Jumps past Return Nothing to return the match.
-                    GoTo Found
+                    Return interf
                 End If
             Next
         Catch ex As Exception
             Throw New Exception(ex.Message)
         End Try
         Return Nothing
-        
-        Found:
-        Return nwSelectedInterface
     End Function
     
 End Class
